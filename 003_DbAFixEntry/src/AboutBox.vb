@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Microsoft.Win32
 Imports System.Reflection
-Imports COA.Globalization
+Imports ZALBEREN.Globalization
 Imports System.Configuration
 Partial Public Class AboutBox
     Inherits BaseForm

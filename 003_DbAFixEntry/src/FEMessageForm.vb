@@ -157,16 +157,16 @@ Public Class FEMessageForm
 
     End Sub
 
-    Private Sub MessageGrid_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub MessageGrid_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MessageGrid.KeyUp
 
         Dim i As Integer
         'key'a' select all
         If e.Control And e.KeyCode = Keys.A Then
-            For i = 1 To MessageGrid.Rows.Count - 1
+            For i = 0 To MessageGrid.Rows.Count - 1
                 MessageGrid.Rows(i).Cells("Selected").Value = True
             Next i
         ElseIf (e.KeyCode = Keys.Enter) Or (e.KeyCode = Keys.Space) Then
-            For i = 1 To MessageGrid.Rows.Count - 1
+            For i = 0 To MessageGrid.Rows.Count - 1
                 If MessageGrid.Rows(i).Selected = True Then
                     MessageGrid.Rows(i).Cells("Selected").Value = Not Boolean.Parse(MessageGrid.Rows(i).Cells("Selected").Text)
                 End If
@@ -177,7 +177,7 @@ Public Class FEMessageForm
 
     End Sub
 
-    Private Sub MessageGrid_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs)
+    Private Sub MessageGrid_CellChange(ByVal sender As Object, ByVal e As Infragistics.Win.UltraWinGrid.CellEventArgs) Handles MessageGrid.CellChange
 
         MessageGrid.PerformAction(UltraGridAction.ToggleCellSel)
 
@@ -387,13 +387,13 @@ Public Class FEMessageForm
                 Dim date1 As DateTime
                 date1 = DirectCast(CompareValue, DateTime)
                 If _originalFilterCondition.ComparisionOperator = FilterComparisionOperator.GreaterThan Then
-                    Return date1.Date > DirectCast(row.Cells(Column).Value, DateTime).Date
+                    Return DirectCast(row.Cells(Column).Value, DateTime).Date > date1.Date
                 ElseIf _originalFilterCondition.ComparisionOperator = FilterComparisionOperator.GreaterThanOrEqualTo Then
-                    Return date1.Date >= DirectCast(row.Cells(Column).Value, DateTime).Date
+                    Return DirectCast(row.Cells(Column).Value, DateTime).Date >= date1.Date
                 ElseIf _originalFilterCondition.ComparisionOperator = FilterComparisionOperator.LessThan Then
-                    Return date1.Date < DirectCast(row.Cells(Column).Value, DateTime).Date
+                    Return DirectCast(row.Cells(Column).Value, DateTime).Date < date1.Date
                 ElseIf _originalFilterCondition.ComparisionOperator = FilterComparisionOperator.LessThanOrEqualTo Then
-                    Return date1.Date <= DirectCast(row.Cells(Column).Value, DateTime).Date
+                    Return DirectCast(row.Cells(Column).Value, DateTime).Date <= date1.Date
                 ElseIf _originalFilterCondition.ComparisionOperator = FilterComparisionOperator.NotEquals Then
                     Return date1.Date <> DirectCast(row.Cells(Column).Value, DateTime).Date
                 Else
