@@ -230,6 +230,7 @@ Public Class FixEntryTests
             Assert.StartsWith("Lists, filters, exports and deletes", about.TextBoxDescription.Text)
             Assert.Equal(New Size(7, 5), CType(about.Controls("picLogo"), PictureBox).Image.Size)
         End Using
+        Registry.CurrentUser.DeleteSubKeyTree("Software\ElviRa\Style", False)
     End Sub
 
     <Fact>

@@ -52,12 +52,13 @@ namespace Infragistics.Win.UltraWinEditors
         {
             Controls.Clear();
             m_buttons.Clear();
-            AutoScroll = true;
-            int top = 0;
+            // Items fill the rows that the height holds, then the next column.
+            int rows = System.Math.Max(1, (Height + ItemSpacingVertical) / (17 + ItemSpacingVertical));
+            int width = Width / ((m_items.Count + rows - 1) / rows);
             foreach (ValueListItem item in m_items)
             {
-                RadioButton button = new RadioButton { Text = item.DisplayText, Left = 0, Top = top, Width = Width - 20, Height = 17 };
-                top += button.Height + ItemSpacingVertical;
+                int n = m_buttons.Count;
+                RadioButton button = new RadioButton { Text = item.DisplayText, Left = n / rows * width, Top = n % rows * (17 + ItemSpacingVertical), Width = width, Height = 17 };
                 m_buttons.Add(button);
                 Controls.Add(button);
             }
