@@ -36,8 +36,6 @@ Namespace Global.ZALBEREN.Globalization
 
         Public Sub AddForm(ByVal form As Form)
             If Not _forms.Contains(form) Then _forms.Add(form)
-            Dim caption As String = GetString(form.Name & ".Caption")
-            If caption IsNot Nothing Then form.Text = caption
             ApplyCaptions(form.Name, form.Controls)
         End Sub
 
