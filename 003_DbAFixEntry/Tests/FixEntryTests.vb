@@ -172,6 +172,17 @@ Public Class FixEntryTests
     End Sub
 
     <Fact>
+    Public Sub GridLayoutIsSavedOnCloseAndComesBack()
+        Dim form As FEMessageForm = OpenMessages()
+        form.MessageGrid.Controls.OfType(Of DataGridView)().First().Columns("Error").Width = 321
+        form.Close()
+        form = OpenMessages()
+        Assert.Equal(321, form.MessageGrid.DisplayLayout.Bands(0).Columns("Error").Width)
+        form.MessageGrid.DisplayLayout.Bands(0).Columns("Error").Width = 253
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub ConfigurationOkSavesTheSettingsAndResetsSplittersOnlyOnALayoutChange()
         Registry.SetValue(Layout, "FixEntryFormSplitPos", "120")
         Using dialog As New ConfigurationDialog
