@@ -231,7 +231,7 @@ namespace Infragistics.Win.UltraWinGrid
 
         internal UltraGrid Grid { get { return m_grid; } }
         internal DataRow DataRow { get { return m_datarow; } }
-        internal bool FilteredOut { get; set; }
+        internal bool FilteredOut { get { return !m_grid.MeetsFilters(this); } }
         internal int Index { get { return m_grid.Rows.IndexOf(this); } }
 
         public CellsCollection Cells { get { return new CellsCollection(this); } }
@@ -410,7 +410,6 @@ namespace Infragistics.Win.UltraWinGrid
                 foreach (DataRow row in table.Rows) m_rows.Add(new UltraGridRow(this, row));
             }
             OnDataBound();
-            foreach (UltraGridRow row in m_rows) row.FilteredOut = !m_filters.Values.All(f => f.FilterConditions.Meets(row));
             Fill();
         }
 
@@ -488,11 +487,7 @@ namespace Infragistics.Win.UltraWinGrid
                 if (e.Cancel) return;
             }
             m_filters[column.Key] = filter;
-            foreach (UltraGridRow row in m_rows)
-            {
-                row.FilteredOut = !m_filters.Values.All(f => f.FilterConditions.Meets(row));
-                ShowRow(row);
-            }
+            foreach (UltraGridRow row in m_rows) ShowRow(row);
         }
 
         void PlaceFilterBoxes()
@@ -525,6 +520,7 @@ namespace Infragistics.Win.UltraWinGrid
             view.Visible = visible;
         }
 
+        internal bool MeetsFilters(UltraGridRow row) { return m_filters.Values.All(f => f.FilterConditions.Meets(row)); }
         internal bool IsSelected(UltraGridRow row) { return m_view.Rows[row.Index].Selected; }
         internal void Select(UltraGridRow row, bool selected) { m_view.Rows[row.Index].Selected = selected; }
 
