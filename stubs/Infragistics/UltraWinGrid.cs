@@ -227,12 +227,12 @@ namespace Infragistics.Win.UltraWinGrid
         readonly DataRow m_datarow;
         bool m_hidden;
 
-        internal UltraGridRow(UltraGrid grid, DataRow datarow) { m_grid = grid; m_datarow = datarow; }
+        internal UltraGridRow(UltraGrid grid, DataRow datarow, int index) { m_grid = grid; m_datarow = datarow; Index = index; }
 
         internal UltraGrid Grid { get { return m_grid; } }
         internal DataRow DataRow { get { return m_datarow; } }
         internal bool FilteredOut { get { return !m_grid.MeetsFilters(this); } }
-        internal int Index { get { return m_grid.Rows.IndexOf(this); } }
+        internal int Index { get; private set; }
 
         public CellsCollection Cells { get { return new CellsCollection(this); } }
         public bool Hidden { get { return m_hidden; } set { m_hidden = value; m_grid.ShowRow(this); } }
@@ -407,7 +407,7 @@ namespace Infragistics.Win.UltraWinGrid
                     }
                     column.DataType = dc.DataType;
                 }
-                foreach (DataRow row in table.Rows) m_rows.Add(new UltraGridRow(this, row));
+                foreach (DataRow row in table.Rows) m_rows.Add(new UltraGridRow(this, row, m_rows.Count));
             }
             OnDataBound();
             Fill();
@@ -425,7 +425,8 @@ namespace Infragistics.Win.UltraWinGrid
             bool filterrow = m_layout.Override.FilterUIType == FilterUIType.FilterRow && m_layout.Override.AllowRowFiltering == DefaultableBoolean.True;
             m_filterrow.Visible = filterrow;
             m_view.RowHeadersVisible = m_layout.Override.RowSelectors != DefaultableBoolean.False;
-            foreach (UltraGridColumn column in ShownColumns)
+            List<UltraGridColumn> shown = ShownColumns.ToList();
+            foreach (UltraGridColumn column in shown)
             {
                 DataGridViewColumn view = column.DataType == typeof(bool) ? (DataGridViewColumn)new DataGridViewCheckBoxColumn() : new DataGridViewTextBoxColumn();
                 view.Name = column.Key;
@@ -439,7 +440,7 @@ namespace Infragistics.Win.UltraWinGrid
             foreach (UltraGridRow row in m_rows)
             {
                 m_view.Rows.Add();
-                foreach (UltraGridColumn column in ShownColumns) ShowValue(row, column);
+                foreach (UltraGridColumn column in shown) ShowValue(row, column);
                 ShowRow(row);
             }
             m_view.ClearSelection();
