@@ -2,6 +2,7 @@ using System;
 using System.Drawing;
 using System.Drawing.Imaging;
 using System.IO;
+using System.Windows.Forms;
 using DbImageViewer;
 using Xunit;
 
@@ -42,16 +43,24 @@ public class ImageViewerTests
     [Fact]
     public void ZoomFitAndActualSizeScaleTheScrolledSize()
     {
-        uctlImageViewer viewer = Show(MakeImage(400, 200));
-        Assert.Equal(new Size(400, 200), viewer.AutoScrollMinSize);
+        uctlImageViewer viewer = Show(MakeImage(200, 400));
+        Assert.Equal(new Size(200, 400), viewer.AutoScrollMinSize);
         viewer.ZoomBy(0.5f);
-        Assert.Equal(new Size(200, 100), viewer.AutoScrollMinSize);
-        viewer.FitToWidth();
-        Assert.Equal(viewer.ClientSize.Width, viewer.AutoScrollMinSize.Width);
-        viewer.FitPage = true;
-        Assert.True(viewer.AutoScrollMinSize.Width <= viewer.ClientSize.Width && viewer.AutoScrollMinSize.Height <= viewer.ClientSize.Height);
-        viewer.ActualSize();
-        Assert.Equal(new Size(400, 200), viewer.AutoScrollMinSize);
+        Assert.Equal(new Size(100, 200), viewer.AutoScrollMinSize);
+        using (Form form = new Form())
+        {
+            // A page taller than the control: its width fits beside the vertical scrollbar.
+            form.Controls.Add(viewer);
+            form.Show();
+            viewer.FitToWidth();
+            Application.DoEvents();
+            Assert.True(viewer.VerticalScroll.Visible);
+            Assert.False(viewer.HorizontalScroll.Visible);
+            viewer.FitPage = true;
+            Assert.True(viewer.AutoScrollMinSize.Width <= viewer.ClientSize.Width && viewer.AutoScrollMinSize.Height <= viewer.ClientSize.Height);
+            viewer.ActualSize();
+            Assert.Equal(new Size(200, 400), viewer.AutoScrollMinSize);
+        }
     }
 
     [Fact]

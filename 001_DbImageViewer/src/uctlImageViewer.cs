@@ -91,7 +91,10 @@ namespace DbImageViewer
 		{
 			if (m_image == null) return;
 			m_fitpage = false;
-			m_scale = (float)ClientSize.Width / m_image.Width;
+			// A page taller than the control brings in the vertical scrollbar: fit the width beside it.
+			int width = Width;
+			if ((float)m_image.Height * width / m_image.Width > Height) width -= SystemInformation.VerticalScrollBarWidth;
+			m_scale = (float)width / m_image.Width;
 			UpdateScroll();
 		}
 
