@@ -154,9 +154,14 @@ Public Class FixEntryTests
 
     <Fact>
     Public Sub BoundsAreSavedOnlyInTheNormalState()
-        Dim form As FEMessageForm = OpenMessages()
+        ' Opened from the main form's File menu; File > Exit closes it with the main form.
+        Dim main As New FixEntryListForm
+        main.Show()
+        Dim file As ToolStripMenuItem = CType(main.MainMenuStrip.Items(0), ToolStripMenuItem)
+        file.DropDownItems(0).PerformClick()
+        Dim form As FEMessageForm = CType(main.OwnedForms(0), FEMessageForm)
         form.Bounds = New Rectangle(120, 90, 700, 400)
-        form.Close()
+        file.DropDownItems(3).PerformClick()
         Assert.Equal({120, 90, 700, 400}, {"Left", "Top", "Width", "Height"}.Select(Function(n) CInt(Registry.GetValue(FormKey, n, 0))).ToArray())
         form = OpenMessages()
         Assert.Equal(New Rectangle(120, 90, 700, 400), form.Bounds)

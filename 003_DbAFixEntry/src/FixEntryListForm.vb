@@ -21,7 +21,7 @@ Public Class FixEntryListForm
         MyBase.New()
         Dim menu As New MenuStrip
         Dim file As New ToolStripMenuItem("&File")
-        file.DropDownItems.Add("&Failed Entry Messages", Nothing, Sub() FEMessageForm.Show())
+        file.DropDownItems.Add("&Failed Entry Messages", Nothing, Sub() FEMessageForm.Show(Me))
         file.DropDownItems.Add("&Configuration...", Nothing, Sub() ConfigurationDialog.ShowDialog(Me))
         file.DropDownItems.Add("&About...", Nothing, Sub() AboutBox.ShowDialog(Me))
         file.DropDownItems.Add("E&xit", Nothing, Sub() Me.Close())
@@ -36,6 +36,15 @@ Public Class FixEntryListForm
     Private Sub FixEntryListForm_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         Dim errstr As String = GetFailedEntryMessages(connection, 65535)
         If errstr <> "OK" Then MsgBox(errstr)
+    End Sub
+
+    ''' <summary>
+    ''' Mono closes owned forms without their FormClosing: close them first, so they save their state.
+    ''' </summary>
+    Private Sub FixEntryListForm_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        For Each owned As Form In OwnedForms
+            owned.Close()
+        Next
     End Sub
 
 End Class

@@ -306,6 +306,18 @@ namespace Infragistics.Win.UltraWinGrid
         public UltraGridCell Cell { get; private set; }
     }
 
+    /// <summary>
+    /// The view's cells are read-only and Enter is left to the grid's KeyUp handlers, so the view neither
+    /// moves to the next row on Enter nor toggles a tick box on Space.
+    /// </summary>
+    class GridView : DataGridView
+    {
+        protected override bool ProcessDataGridViewKey(KeyEventArgs e)
+        {
+            return e.KeyCode != Keys.Enter && base.ProcessDataGridViewKey(e);
+        }
+    }
+
     public class UltraGrid : UserControl, ISupportInitialize
     {
         static readonly string[] Operators = { "<>", "<=", ">=", "=", "<", ">" };
@@ -316,10 +328,9 @@ namespace Infragistics.Win.UltraWinGrid
         readonly UltraGridLayout m_layout = new UltraGridLayout();
         readonly RowsCollection m_rows = new RowsCollection();
         readonly Dictionary<string, ColumnFilter> m_filters = new Dictionary<string, ColumnFilter>();
-        readonly DataGridView m_view = new DataGridView();
+        readonly DataGridView m_view = new GridView();
         readonly Panel m_filterrow = new Panel();
         object m_datasource;
-        bool m_filling;
         bool m_initializing;
 
         public event EventHandler<CellEventArgs> CellChange;
@@ -332,8 +343,7 @@ namespace Infragistics.Win.UltraWinGrid
             m_view.AllowUserToDeleteRows = false;
             m_view.AllowUserToOrderColumns = false;
             m_view.SelectionMode = DataGridViewSelectionMode.FullRowSelect;
-            m_view.CurrentCellDirtyStateChanged += delegate { if (m_view.IsCurrentCellDirty) m_view.CommitEdit(DataGridViewDataErrorContexts.Commit); };
-            m_view.CellValueChanged += View_CellValueChanged;
+            m_view.CellMouseClick += View_CellMouseClick;
             m_view.ColumnWidthChanged += delegate(object sender, DataGridViewColumnEventArgs e) { Column(e.Column.Name).Width = e.Column.Width; PlaceFilterBoxes(); };
             m_view.Scroll += delegate { PlaceFilterBoxes(); };
             m_view.KeyUp += delegate(object sender, KeyEventArgs e) { OnKeyUp(e); };
@@ -418,7 +428,6 @@ namespace Infragistics.Win.UltraWinGrid
         /// </summary>
         void Fill()
         {
-            m_filling = true;
             m_view.Rows.Clear();
             m_view.Columns.Clear();
             m_filterrow.Controls.Clear();
@@ -432,7 +441,7 @@ namespace Infragistics.Win.UltraWinGrid
                 view.Name = column.Key;
                 view.HeaderText = column.Key;
                 view.Width = column.Width;
-                view.ReadOnly = column.DataType != typeof(bool);
+                view.ReadOnly = true;
                 view.SortMode = DataGridViewColumnSortMode.NotSortable;
                 m_view.Columns.Add(view);
                 if (filterrow) m_filterrow.Controls.Add(FilterBox(column));
@@ -444,7 +453,6 @@ namespace Infragistics.Win.UltraWinGrid
                 ShowRow(row);
             }
             m_view.ClearSelection();
-            m_filling = false;
             PlaceFilterBoxes();
         }
 
@@ -506,10 +514,7 @@ namespace Infragistics.Win.UltraWinGrid
             if (!m_view.Columns.Contains(column.Key)) return;
             UltraGridCell cell = row.Cells[column];
             DataGridViewCell view = m_view.Rows[row.Index].Cells[column.Key];
-            bool filling = m_filling;
-            m_filling = true;
             view.Value = column.DataType == typeof(bool) ? cell.Value is bool && (bool)cell.Value : (object)cell.Text;
-            m_filling = filling;
         }
 
         internal void ShowRow(UltraGridRow row)
@@ -525,11 +530,14 @@ namespace Infragistics.Win.UltraWinGrid
         internal bool IsSelected(UltraGridRow row) { return m_view.Rows[row.Index].Selected; }
         internal void Select(UltraGridRow row, bool selected) { m_view.Rows[row.Index].Selected = selected; }
 
-        void View_CellValueChanged(object sender, DataGridViewCellEventArgs e)
+        /// <summary>
+        /// A click on a tick box toggles the cell's value at once.
+        /// </summary>
+        void View_CellMouseClick(object sender, DataGridViewCellMouseEventArgs e)
         {
-            if (m_filling || e.RowIndex < 0) return;
+            if (e.RowIndex < 0 || e.ColumnIndex < 0 || !(m_view.Columns[e.ColumnIndex] is DataGridViewCheckBoxColumn)) return;
             UltraGridCell cell = m_rows[e.RowIndex].Cells[m_view.Columns[e.ColumnIndex].Name];
-            cell.Value = m_view.Rows[e.RowIndex].Cells[e.ColumnIndex].Value;
+            cell.Value = !(cell.Value is bool && (bool)cell.Value);
             if (CellChange != null) CellChange(this, new CellEventArgs(cell));
         }
 
