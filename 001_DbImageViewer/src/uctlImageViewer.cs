@@ -145,5 +145,11 @@ namespace DbImageViewer
 			e.Graphics.InterpolationMode = m_interpolationmode;
 			e.Graphics.DrawImage(m_image, AutoScrollPosition.X, AutoScrollPosition.Y, AutoScrollMinSize.Width, AutoScrollMinSize.Height);
 		}
+
+		protected override void Dispose(bool disposing)
+		{
+			if (disposing && m_image != null) m_image.Dispose();
+			base.Dispose(disposing);
+		}
 	}
 }

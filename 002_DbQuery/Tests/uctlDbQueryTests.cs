@@ -90,9 +90,19 @@ public class uctlDbQueryTests
     [Fact]
     public void TextDocumentLoadsIntoTheTextBox()
     {
+        m_control.ViewBlobDocument("localhost", 7000, 5, 11);
+        uctlImageViewer viewer = Viewer;
+        Bitmap image = (Bitmap)typeof(uctlImageViewer).GetField("m_image", BindingFlags.NonPublic | BindingFlags.Instance).GetValue(viewer);
         Assert.True(m_control.ViewBlobDocument("localhost", 7000, 5, 12));
-        Assert.Equal("Dear customer", Field<RichTextBox>("rtxtBlobDisplay").Text);
+        RichTextBox text = Field<RichTextBox>("rtxtBlobDisplay");
+        Assert.Equal("Dear customer", text.Text);
         Assert.Null(Viewer);
+        // The viewer a new document replaces is disposed with what it holds.
+        Assert.True(viewer.IsDisposed);
+        Assert.Throws<ArgumentException>(() => image.Width);
+        m_control.ViewBlobDocument("localhost", 7000, 5, 11);
+        Assert.True(text.IsDisposed);
+        Assert.Throws<ArgumentException>(() => text.Font.GetHeight());
     }
 
     [Fact]

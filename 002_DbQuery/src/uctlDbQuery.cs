@@ -255,16 +255,20 @@ namespace DbQuery
             if (wbBlobDisplay1 != null)
             {
                 this.Controls.Remove(wbBlobDisplay1);
+                wbBlobDisplay1.Dispose();
                 wbBlobDisplay1 = null;
             }
             if (dbBlobDisplay1 != null)
             {
                 this.Controls.Remove(dbBlobDisplay1);
+                dbBlobDisplay1.Dispose();
                 dbBlobDisplay1 = null;
             }
             if (rtxtBlobDisplay != null)
             {
                 this.Controls.Remove(rtxtBlobDisplay);
+                rtxtBlobDisplay.Dispose();
+                rtxtBlobDisplay.Font.Dispose();
                 rtxtBlobDisplay = null;
             }
         }

@@ -61,6 +61,7 @@ Partial Public Class AboutBox
             ' Appending String.Empty turns a missing registry value into "" instead of Nothing.
             ImagePath = CStr(RegKey.GetValue("StylePath") & String.Empty)
             Dim StyleFolderName As String = CStr(RegKey.GetValue("Style") & String.Empty)
+            RegKey.Close()
             ' For example "Styles" and "Blue" give "Styles\Blue"; an empty part leaves the other
             ' unchanged.
             ImagePath = Path.Combine(ImagePath, StyleFolderName)
