@@ -59,13 +59,13 @@ namespace DbImageViewer
             /// </summary>
             private string NextName()
             {
-                string S = "";
+                string name = "";
                 for (int i = 1; true; i++)
                 {
-                    S = i.ToString();
-                    if (FindAnnotation(S) == null) break;
+                    name = i.ToString();
+                    if (FindAnnotation(name) == null) break;
                 }
-                return S;
+                return name;
             }
 
 
