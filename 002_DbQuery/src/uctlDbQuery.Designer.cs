@@ -224,7 +224,7 @@ namespace DbQuery
             this.Controls.Add(this.tbDisplay);
             this.Name = "uctlDbQuery";
             this.Size = new System.Drawing.Size(360, 264);
-            this.Load += new System.EventHandler(this.UserControl1_Load);
+            this.Load += new System.EventHandler(this.uctlDbQuery_Load);
             this.tbDisplay.ResumeLayout(false);
             this.tbDisplay.PerformLayout();
             this.ResumeLayout(false);

@@ -39,7 +39,7 @@ namespace DbQuery
             tbDisplay.Visible = false;
         }
 
-        private void UserControl1_Load(object sender, EventArgs e)
+        private void uctlDbQuery_Load(object sender, EventArgs e)
         {
         }
 
