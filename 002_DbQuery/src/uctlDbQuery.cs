@@ -151,10 +151,8 @@ namespace DbQuery
         }
         private void PreviousPage()
         {
-            int nsides = 0;
             if (dbBlobDisplay1 == null) return;
             if (objBlobContainer == null) return;
-            nsides = objBlobContainer.SidesCount;
             // Stops at page 1, so the position never goes below 1 here.
             if (m_pagepos <= 1) return;
             m_pagepos--;
@@ -222,7 +220,7 @@ namespace DbQuery
             // taking an invalid one.
             if (height >0) wbBlobDisplay1.Height = height;
             // Anchoring on all four sides makes the browser resize with this control.
-            wbBlobDisplay1.Anchor = ((AnchorStyles)(((AnchorStyles.Top | AnchorStyles.Bottom) | AnchorStyles.Left) | AnchorStyles.Right));
+            wbBlobDisplay1.Anchor = AnchorStyles.Top | AnchorStyles.Bottom | AnchorStyles.Left | AnchorStyles.Right;
         }
         /// <summary>
         /// Always leaves room for the toolbar, because LoadPage shows the toolbar for every image
@@ -243,7 +241,7 @@ namespace DbQuery
             dbBlobDisplay1.BandingMode = DbImageViewer.uctlImageViewer.BandingEnums.Auto;
             dbBlobDisplay1.FitPage = true;
             dbBlobDisplay1.InterpolationMode = InterpolationMode.High;
-            dbBlobDisplay1.Anchor = ((AnchorStyles)(((AnchorStyles.Top | AnchorStyles.Bottom) | AnchorStyles.Left) | AnchorStyles.Right));
+            dbBlobDisplay1.Anchor = AnchorStyles.Top | AnchorStyles.Bottom | AnchorStyles.Left | AnchorStyles.Right;
         }
         /// <summary>
         /// Removes whichever viewers exist, so at most one viewer occupies the control after the
@@ -391,12 +389,12 @@ namespace DbQuery
         {
             // Zoom in and zoom out are not exact inverses: 1.24 × 0.8 = 0.992, so one step in and
             // one step out leaves 99.2% of the starting scale.
-            dbBlobDisplay1.ZoomBy((float)1.24);
+            dbBlobDisplay1.ZoomBy(1.24f);
         }
 
         private void ZoomOut()
         {
-            dbBlobDisplay1.ZoomBy((float)0.8);
+            dbBlobDisplay1.ZoomBy(0.8f);
         }
 
         private int Rotate(bool bclockwise)
