@@ -18,7 +18,7 @@ Public Class FEMessageForm
         Dim ErrorColumn As System.Data.DataColumn
         Dim porth As System.Data.DataColumn
         Dim sourceh As System.Data.DataColumn
-        Dim seltimeh As System.Data.DataColumn
+        Dim selectedh As System.Data.DataColumn
         Dim timeh As System.Data.DataColumn
         Dim userh As System.Data.DataColumn
         Dim commenth As System.Data.DataColumn
@@ -42,9 +42,9 @@ Public Class FEMessageForm
         MyDataTable.Columns.Add(timeh)
 
         'Create Selected column.
-        seltimeh = New System.Data.DataColumn("Selected")
-        seltimeh.DataType = System.Type.GetType("System.Boolean")
-        MyDataTable.Columns.Add(seltimeh)
+        selectedh = New System.Data.DataColumn("Selected")
+        selectedh.DataType = System.Type.GetType("System.Boolean")
+        MyDataTable.Columns.Add(selectedh)
 
         'create Port Column
         porth = New System.Data.DataColumn("Port")
@@ -254,9 +254,9 @@ Public Class FEMessageForm
                         MyDataTable.Columns.Add(timeh)
 
                         'create selected column
-                        Dim seltimeh = New System.Data.DataColumn("Selected")
-                        seltimeh.DataType = System.Type.GetType("System.Boolean")
-                        MyDataTable.Columns.Add(seltimeh)
+                        Dim selectedh = New System.Data.DataColumn("Selected")
+                        selectedh.DataType = System.Type.GetType("System.Boolean")
+                        MyDataTable.Columns.Add(selectedh)
 
                         'create port header
                         Dim porth = New System.Data.DataColumn("Port")
