@@ -116,7 +116,6 @@ Public Class FEMessageForm
         'Execute the Source filter
         Dim f As Infragistics.Win.UltraWinToolbars.StateButtonTool
         Dim tb As Infragistics.Win.UltraWinToolbars.TextBoxTool
-        Dim lenvar As Integer
 
         f = CType(TmrMenu.Tools("SourceFilterButton"), Infragistics.Win.UltraWinToolbars.StateButtonTool)
         tb = CType(TmrMenu.Tools("SourceFilterTextBox"), Infragistics.Win.UltraWinToolbars.TextBoxTool)
@@ -124,7 +123,6 @@ Public Class FEMessageForm
         ' The filter applies only when the state button is checked and the text box is not empty.
         ' Otherwise every row stays visible.
         If (f.Checked And tb.Text <> String.Empty) Then
-            lenvar = Len(tb.Text)
             i = 0
 
             Do While i < MessageGrid.Rows.Count
